@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class admin_hostsoperatingsystems_editoperatingsystem_aspx
         Inherits Global.admin_hostsoperatingsystems_editoperatingsystem
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared _initialized As Boolean
         Private Shared _fileDependencies As Object
