@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.IO
 Imports System.Net
 Imports System.Net.Http
@@ -166,19 +165,8 @@ Public Class EditOperatingSystemTests
         Return Sql("SELECT HeartbeatTime FROM Hosts WHERE OperatingSystemID = @p0", OperatingSystemID).Rows.Cast(Of DataRow)().Select(Function(r) CType(r(0), TimeSpan)).ToList()
     End Function
 
-    Private Shared Function Sql(ByVal Query As String, ByVal ParamArray Values() As Object) As DataTable
-        Dim dt As New DataTable
-        Using connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("Database").ConnectionString)
-            Using command As New NpgsqlCommand(Query, connection)
-                For i As Integer = 0 To Values.Length - 1
-                    command.Parameters.AddWithValue("p" & i, Values(i))
-                Next
-                Using adapter As New NpgsqlDataAdapter(command)
-                    adapter.Fill(dt)
-                End Using
-            End Using
-        End Using
-        Return dt
+    Private Shared Function Sql(ByVal Statement As String, ByVal ParamArray Values() As Object) As DataTable
+        Return Query(Statement, Values.Select(Function(value, i) New NpgsqlParameter("p" & i, value)).ToArray())
     End Function
 
     ' Opens the record's page as the user, without following a redirect.
