@@ -74,7 +74,7 @@ Public Class EditOperatingSystemTests
             {"HeartbeatStartHour$DateEndPeriod", "13:00"}, {"HeartbeatEndHour$DateInput1", "20:30"}})
 
         Assert.Equal("/admin/hostsoperatingsystems/operatingsystems.aspx", response.Headers.Location.OriginalString)
-        Dim row As DataRow = Sql("SELECT * FROM OperatingSystems WHERE OperatingSystemID = @p0", id).Rows(0)
+        Dim row As DataRow = Record(id)
         Assert.Equal({CObj(other), Tag & "Renamed", Tag & "NewAD", 13, 20},
                      {row("HostTypeID"), row("OperatingSystem"), row("ADAttribute"), row("HeartbeatStartHour"), row("HeartbeatEndHour")})
         Assert.All(HeartbeatTimes(id), Sub(time) Assert.InRange(time, TimeSpan.FromHours(13), TimeSpan.FromHours(20) - TimeSpan.FromTicks(1)))
@@ -89,7 +89,7 @@ Public Class EditOperatingSystemTests
         PostBack(id, "SaveButton", New Dictionary(Of String, String) From {
             {"ADAttribute", Tag & "NewAD"}, {"HeartbeatStartHour$DateEndPeriod", "09:45"}})
 
-        Assert.Equal(Tag & "NewAD", Sql("SELECT ADAttribute FROM OperatingSystems WHERE OperatingSystemID = @p0", id).Rows(0)(0))
+        Assert.Equal(Tag & "NewAD", Record(id)("ADAttribute"))
         Assert.Equal({New TimeSpan(12, 34, 56)}, HeartbeatTimes(id))
     End Sub
 
@@ -101,8 +101,8 @@ Public Class EditOperatingSystemTests
             {"OperatingSystem", Tag & "Renamed"}, {"HeartbeatStartHour$DateEndPeriod", "13:00"}})
 
         Assert.Equal("/admin/hostsoperatingsystems/operatingsystems.aspx", response.Headers.Location.OriginalString)
-        Assert.Equal(Tag & "OS", Sql("SELECT OperatingSystem FROM OperatingSystems WHERE OperatingSystemID = @p0", id).Rows(0)(0))
-        Assert.Equal(9, Sql("SELECT HeartbeatStartHour FROM OperatingSystems WHERE OperatingSystemID = @p0", id).Rows(0)(0))
+        Dim row As DataRow = Record(id)
+        Assert.Equal({CObj(Tag & "OS"), 9}, {row("OperatingSystem"), row("HeartbeatStartHour")})
     End Sub
 
     ' The web server always signs a request in, so this check is made in-process, in a domain of its
@@ -160,6 +160,10 @@ Public Class EditOperatingSystemTests
     Private Sub NewHost(ByVal OperatingSystemID As Integer, ByVal HeartbeatTime As String)
         Sql("INSERT INTO Hosts (HostName, OperatingSystemID, HeartbeatTime) VALUES (@p0, @p1, CAST(@p2 AS time))", Tag & "host", OperatingSystemID, HeartbeatTime)
     End Sub
+
+    Private Shared Function Record(ByVal OperatingSystemID As Integer) As DataRow
+        Return Sql("SELECT * FROM OperatingSystems WHERE OperatingSystemID = @p0", OperatingSystemID).Rows(0)
+    End Function
 
     Private Function HeartbeatTimes(ByVal OperatingSystemID As Integer) As List(Of TimeSpan)
         Return Sql("SELECT HeartbeatTime FROM Hosts WHERE OperatingSystemID = @p0", OperatingSystemID).Rows.Cast(Of DataRow)().Select(Function(r) CType(r(0), TimeSpan)).ToList()
