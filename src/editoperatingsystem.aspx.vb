@@ -49,7 +49,7 @@ Partial Class admin_hostsoperatingsystems_editoperatingsystem
                 ADAttribute.Text = dr("ADAttribute").ToString()
                 ' The stored value is a whole hour, so "9" becomes "9:00", which parses as 09:00.
                 HeartbeatStartHour.SelectedTime = TimeSpan.Parse(dr("HeartbeatStartHour").ToString() & ":00")
-                HeartbeatEndHour.DbSelectedDate = TimeSpan.Parse(dr("HeartbeatEndHour").ToString() & ":00")
+                HeartbeatEndHour.SelectedTime = TimeSpan.Parse(dr("HeartbeatEndHour").ToString() & ":00")
                 ' These hidden boxes keep the stored hours across the postback, giving Save the
                 ' values to compare against.
                 Hidden_HeartbeatStartHour.Text = dr("HeartbeatStartHour").ToString()

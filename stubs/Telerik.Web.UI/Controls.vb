@@ -100,15 +100,6 @@ Namespace Telerik.Web.UI
                 DateInput.Text = If(value.HasValue, value.Value.ToString("hh\:mm"), "")
             End Set
         End Property
-
-        Public Property DbSelectedDate As Object
-            Get
-                Return SelectedTime
-            End Get
-            Set(value As Object)
-                SelectedTime = CType(value, TimeSpan?)
-            End Set
-        End Property
     End Class
 
 End Namespace
