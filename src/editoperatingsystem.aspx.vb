@@ -34,13 +34,10 @@ Partial Class admin_hostsoperatingsystems_editoperatingsystem
 
     Sub PopulateFields()
 
-        Dim dt As New DataTable
-        Dim LogText As String = ""
-
-        dt = Passwordstate.OperatingSystem.QueryOperatingSystems("", Request.QueryString("OperatingSystemID"))
+        Dim dt As DataTable = Passwordstate.OperatingSystem.QueryOperatingSystems("", Request.QueryString("OperatingSystemID"))
 
         If dt.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each dr As DataRow In dt.Rows
@@ -69,17 +66,12 @@ Partial Class admin_hostsoperatingsystems_editoperatingsystem
 
     Sub QueryHostTypes()
 
-        Dim LogText As String = ""
-        Dim dt As New DataTable
-        Dim ListItemID As New Integer
-        ListItemID = 0
+        Dim ListItemID As Integer = 0
 
-        Dim SortExpression As String = ""
-
-        dt = HostType.QueryHostTypes(New String() {""})
+        Dim dt As DataTable = HostType.QueryHostTypes(New String() {""})
 
         If dt.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each dr As DataRow In dt.Rows
@@ -108,12 +100,12 @@ Partial Class admin_hostsoperatingsystems_editoperatingsystem
     Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
 
         ' Only the hour part is saved; a picked time of 14:30 is stored as 14.
-        Passwordstate.OperatingSystem.UpdateOperatingSystem(Request.QueryString("OperatingSystemID"), HostTypes.SelectedValue, OperatingSystem.Text, ADAttribute.Text, CInt(HeartbeatStartHour.SelectedTime.Value.Hours.ToString()), CInt(HeartbeatEndHour.SelectedTime.Value.Hours.ToString()))
+        Passwordstate.OperatingSystem.UpdateOperatingSystem(Request.QueryString("OperatingSystemID"), HostTypes.SelectedValue, OperatingSystem.Text, ADAttribute.Text, HeartbeatStartHour.SelectedTime.Value.Hours, HeartbeatEndHour.SelectedTime.Value.Hours)
 
         ' Heartbeat times are re-spread only when either hour differs from the one loaded with the
         ' page, so saving just the name or attribute leaves existing host schedules alone.
         If (Trim(HeartbeatStartHour.SelectedTime.Value.Hours.ToString()) <> Trim(Hidden_HeartbeatStartHour.Text)) Or (Trim(HeartbeatEndHour.SelectedTime.Value.Hours.ToString()) <> Trim(Hidden_HeartbeatEndHour.Text)) Then
-            Host.RandomizeHeartbeatTimes(OperatingSystem.Text, CInt(HeartbeatStartHour.SelectedTime.Value.Hours.ToString()), CInt(HeartbeatEndHour.SelectedTime.Value.Hours.ToString()))
+            Host.RandomizeHeartbeatTimes(OperatingSystem.Text, HeartbeatStartHour.SelectedTime.Value.Hours, HeartbeatEndHour.SelectedTime.Value.Hours)
         End If
 
         Response.Redirect("operatingsystems.aspx")
